@@ -25,16 +25,16 @@ Public Class Form1Tests
         Dim timer As New Timer With {.Interval = 300}
         AddHandler timer.Tick, Sub()
                                    If acted Then
-                   failure = New Exception("The form stayed open.")
-                   form.Close()
-                   Return
+                                       failure = New Exception("The form stayed open.")
+                                       form.Close()
+                                       Return
                                    End If
                                    acted = True
                                    Try
-                   act(form)
+                                       act(form)
                                    Catch ex As Exception
-                   failure = ex
-                   form.Close()
+                                       failure = ex
+                                       form.Close()
                                    End Try
                                End Sub
         timer.Start()
