@@ -42,9 +42,18 @@ Public Class Form1
 
         'Declare Input
         Dim invApp As Inventor.Application
-        invApp = GetObject(Nothing, "Inventor.Application")
+        ' Inventor or its drawing may be gone since Form1_Shown: the form then stays open with its edits.
+        Try
+            invApp = GetObject(Nothing, "Inventor.Application")
+        Catch ex As System.Exception
+            MsgBox("Inventor must be running with a drawing document open.", MsgBoxStyle.Critical, "No Drawing")
+            Exit Sub
+        End Try
         Dim oDrgDoc As Inventor.DrawingDocument
-        ' This assumes the active document is still the drawing that Form1_Shown checked.
+        If invApp.ActiveDocumentType <> DocumentTypeEnum.kDrawingDocumentObject Then
+            MsgBox("Inventor must be running with a drawing document open.", MsgBoxStyle.Critical, "No Drawing")
+            Exit Sub
+        End If
         oDrgDoc = invApp.ActiveDocument
 
 

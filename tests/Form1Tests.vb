@@ -90,6 +90,13 @@ Public Class Form1Tests
                 f.txtCompany.Text = "Other Works"
                 Click(f.txtCheckedDate)
                 Pick(f.calSelectDate, checkedDate)
+                ' With a part active, or with the drawing gone, OK says so and the form keeps its edits.
+                For Each other As String In {OpenCopy(".ipt"), Nothing}
+                    Environment.SetEnvironmentVariable("INVENTOR_DOCUMENT", other)
+                    f.BeginInvoke(Sub() Application.OpenForms.Cast(Of Form).Single(Function(o) o IsNot f).Close())
+                    f.btnOK.PerformClick()
+                Next
+                Environment.SetEnvironmentVariable("INVENTOR_DOCUMENT", path)
                 f.btnOK.PerformClick()
             End Sub)
         Dim sets = New Inventor.DrawingDocument(path).PropertySets
