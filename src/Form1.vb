@@ -58,31 +58,31 @@ Public Class Form1
 
 
         'Set properties
-        Dim oPropSet As PropertySet
-        oPropSet = oDrgDoc.PropertySets("Design Tracking Properties")
+        Dim oPropSetDesign As PropertySet
+        oPropSetDesign = oDrgDoc.PropertySets("Design Tracking Properties")
 
-        oPropSet.Item("Checked By").Value = txtChecked.Text
+        oPropSetDesign.Item("Checked By").Value = txtChecked.Text
         ' Empty date boxes are skipped, which leaves the stored date unchanged. CDate would throw
         ' on empty text.
-        If txtCheckedDate.Text <> "" Then oPropSet.Item("Date Checked").Value = CDate(txtCheckedDate.Text)
-        oPropSet.Item("Mfg Approved By").Value = txtMFG.Text
-        If txtMFGDate.Text <> "" Then oPropSet.Item("Mfg Date Approved").Value = CDate(txtMFGDate.Text)
-        oPropSet.Item("Engr Approved By").Value = txtApproved.Text
-        If txtApprovedDate.Text <> "" Then oPropSet.Item("Engr Date Approved").Value = CDate(txtApprovedDate.Text)
-        oPropSet.Item("Part Number").Value = txtPartNumber.Text
+        If txtCheckedDate.Text <> "" Then oPropSetDesign.Item("Date Checked").Value = CDate(txtCheckedDate.Text)
+        oPropSetDesign.Item("Mfg Approved By").Value = txtMFG.Text
+        If txtMFGDate.Text <> "" Then oPropSetDesign.Item("Mfg Date Approved").Value = CDate(txtMFGDate.Text)
+        oPropSetDesign.Item("Engr Approved By").Value = txtApproved.Text
+        If txtApprovedDate.Text <> "" Then oPropSetDesign.Item("Engr Date Approved").Value = CDate(txtApprovedDate.Text)
+        oPropSetDesign.Item("Part Number").Value = txtPartNumber.Text
         ' This has no empty check. The box is filled on load and is read-only, so it only changes
         ' through the calendar.
-        oPropSet.Item("Creation Time").Value = CDate(txtDrawnDate.Text)
+        oPropSetDesign.Item("Creation Time").Value = CDate(txtDrawnDate.Text)
 
-        Dim oPropSet2 As PropertySet
-        oPropSet2 = oDrgDoc.PropertySets("Inventor Summary Information")
-        oPropSet2.Item("Author").Value = txtDrawn.Text
-        oPropSet2.Item("Revision Number").Value = txtRevNumber.Text
-        oPropSet2.Item("Title").Value = txtTitle.Text
+        Dim oPropSetSumInfo As PropertySet
+        oPropSetSumInfo = oDrgDoc.PropertySets("Inventor Summary Information")
+        oPropSetSumInfo.Item("Author").Value = txtDrawn.Text
+        oPropSetSumInfo.Item("Revision Number").Value = txtRevNumber.Text
+        oPropSetSumInfo.Item("Title").Value = txtTitle.Text
 
-        Dim oPropSet3 As PropertySet
-        oPropSet3 = oDrgDoc.PropertySets("Inventor Document Summary Information")
-        oPropSet3.Item("Company").Value = txtCompany.Text
+        Dim oPropSetDocInfo As PropertySet
+        oPropSetDocInfo = oDrgDoc.PropertySets("Inventor Document Summary Information")
+        oPropSetDocInfo.Item("Company").Value = txtCompany.Text
 
 
         'Update Document
